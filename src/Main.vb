@@ -27,7 +27,7 @@ Public Class Main
         ChDir(TempDir)
         File.WriteAllBytes("adb.exe", My.Resources.adb_exe)
         File.WriteAllBytes("AdbWinApi.dll", My.Resources.AdbWinApi_dll)
-        File.WriteAllBytes("AdbWinUsbApi.dll", My.Resources.AdbWinApi_dll)
+        File.WriteAllBytes("AdbWinUsbApi.dll", My.Resources.AdbWinUsbApi_dll)
         File.WriteAllBytes("sleeper.exe", My.Resources.sleeper_exe)
         File.WriteAllText("dmesg.bat", My.Resources.dmesg_bat)
         File.WriteAllText("extractdmesg.bat", My.Resources.extractdmesg_bat)

@@ -1,0 +1,3 @@
+@echo off
+adb.exe shell dmesg
+pause

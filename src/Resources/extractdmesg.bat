@@ -1,0 +1,2 @@
+@echo off
+adb.exe shell dmesg > "%USERPROFILE%\Desktop\dmesg.txt"
