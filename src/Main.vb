@@ -22,8 +22,8 @@ Public Class Main
         End If
         ' CreateDirectory does nothing if the folder survived the delete above.
         Directory.CreateDirectory(TempDir) 'creates the temp directory
-        ' The WriteAll calls below and every later Process start use bare file names, so the
-        ' current directory must be TempDir.
+        ' The WriteAll calls below and the shell helpers' Process starts use bare file names, so
+        ' the current directory must be TempDir.
         ChDir(TempDir)
         File.WriteAllBytes("adb.exe", My.Resources.adb_exe)
         File.WriteAllBytes("AdbWinApi.dll", My.Resources.AdbWinApi_dll)
@@ -338,7 +338,7 @@ Public Class Main
         btnExtractSerialno.Text = "Extracting Serial Number String..."
         ShellWaitHide("sleeper.exe", "100")
         Dim process As New System.Diagnostics.Process
-        process.StartInfo.FileName = "adb.exe"
+        process.StartInfo.FileName = TempDir & "\adb.exe"
         process.StartInfo.UseShellExecute = False
         process.StartInfo.CreateNoWindow = True
         process.StartInfo.RedirectStandardInput = True
@@ -372,7 +372,7 @@ Public Class Main
         btnExtractBLVersion.Text = "Extracting Bootloader Version String..."
         ShellWaitHide("sleeper.exe", "100")
         Dim process As New System.Diagnostics.Process
-        process.StartInfo.FileName = "adb.exe"
+        process.StartInfo.FileName = TempDir & "\adb.exe"
         process.StartInfo.UseShellExecute = False
         process.StartInfo.CreateNoWindow = True
         process.StartInfo.RedirectStandardInput = True
