@@ -14,11 +14,11 @@ Module Tablet
     Public ReadOnly Folder As String = Path.Combine(Stubs, "tablet")
     Public ReadOnly Temp As String = Path.Combine(Path.GetTempPath(), "a500-tests")
 
-    Public Function StartMain(Optional ByVal devices As String = "pnp-devices.txt") As A500Manager.Main
+    Public Function StartMain() As A500Manager.Main
         Directory.CreateDirectory(Temp)
         Environment.SetEnvironmentVariable("TEMP", Temp)
         Environment.SetEnvironmentVariable("A500_TABLET", Folder)
-        Environment.SetEnvironmentVariable("PNP_DEVICES", Path.Combine(Stubs, devices))
+        Environment.SetEnvironmentVariable("PNP_DEVICES", Path.Combine(Stubs, "pnp-devices.txt"))
         Dim form As New A500Manager.Main
         form.Show()
         Return form
