@@ -15,8 +15,7 @@ Namespace System.Management
         Public Function [Get]() As ManagementObjectCollection
             Dim devices As New ManagementObjectCollection
             Dim listFile As String = Environment.GetEnvironmentVariable("PNP_DEVICES")
-            If query.IndexOf("Win32_PnPEntity", StringComparison.OrdinalIgnoreCase) >= 0 AndAlso
-                Not String.IsNullOrEmpty(listFile) AndAlso File.Exists(listFile) Then
+            If query.IndexOf("Win32_PnPEntity", StringComparison.OrdinalIgnoreCase) >= 0 AndAlso File.Exists(listFile) Then
                 For Each caption As String In File.ReadAllLines(listFile)
                     devices.Add(New ManagementObject(caption))
                 Next
