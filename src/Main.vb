@@ -61,24 +61,25 @@ Public Class Main
     ''' caption the checks run top to bottom.
     ''' </summary>
     Public Function DeviceDetected2()
-        Dim Searcher As New ManagementObjectSearcher( _
-            "SELECT * From Win32_PnPEntity")
-        For Each queryObject As ManagementObject In Searcher.Get()
-            Dim FieldCaption As String = queryObject("Caption")
-            If InStr(FieldCaption, "APX", CompareMethod.Text) > 0 Then
-                tsslblA500Mode.Text = "A500 Detected in APX Mode. Please install the drivers!"
-                Return True
-            ElseIf InStr(FieldCaption, "Acer USB Boot-recovery driver", CompareMethod.Text) > 0 Then
-                tsslblA500Mode.Text = "A500 Detected in APX Mode"
-                Return True
-            ElseIf InStr(FieldCaption, "ACER Composite ADB Interface", CompareMethod.Text) > 0 Then
-                tsslblA500Mode.Text = "A500 Detected in normal mode, Debugging Enabled"
-                Return True
-            ElseIf InStr(FieldCaption, "ACER Fastboot interface", CompareMethod.Text) > 0 Then
-                tsslblA500Mode.Text = "A500 Detected in Fastboot mode"
-                Return True
-            End If
-        Next
+        Using Searcher As New ManagementObjectSearcher( _
+            "SELECT * From Win32_PnPEntity"), Results As ManagementObjectCollection = Searcher.Get()
+            For Each queryObject As ManagementObject In Results
+                Dim FieldCaption As String = queryObject("Caption")
+                If InStr(FieldCaption, "APX", CompareMethod.Text) > 0 Then
+                    tsslblA500Mode.Text = "A500 Detected in APX Mode. Please install the drivers!"
+                    Return True
+                ElseIf InStr(FieldCaption, "Acer USB Boot-recovery driver", CompareMethod.Text) > 0 Then
+                    tsslblA500Mode.Text = "A500 Detected in APX Mode"
+                    Return True
+                ElseIf InStr(FieldCaption, "ACER Composite ADB Interface", CompareMethod.Text) > 0 Then
+                    tsslblA500Mode.Text = "A500 Detected in normal mode, Debugging Enabled"
+                    Return True
+                ElseIf InStr(FieldCaption, "ACER Fastboot interface", CompareMethod.Text) > 0 Then
+                    tsslblA500Mode.Text = "A500 Detected in Fastboot mode"
+                    Return True
+                End If
+            Next
+        End Using
         Return False
     End Function
 
@@ -178,6 +179,7 @@ Public Class Main
                 Next i
             End While
             .WaitForExit()
+            .Dispose()
         End With
     End Sub
     ''' <summary>
@@ -358,6 +360,10 @@ Public Class Main
         ' including any trailing newline.
         process.WaitForExit()
         txtSerialno.Text = mstreamotpt.ReadToEnd()
+        stmwrter.Dispose()
+        mstreamotpt.Dispose()
+        mstreamerr.Dispose()
+        process.Dispose()
         btnExtractSerialno.Text = "Killing ADB Server..."
         ShellWaitHide("adb.exe", "kill-server")
         btnExtractSerialno.Text = "Get Serial Number"
@@ -389,6 +395,10 @@ Public Class Main
         stmwrter.AutoFlush = True
         process.WaitForExit()
         txtBLVersion.Text = mstreamotpt.ReadToEnd()
+        stmwrter.Dispose()
+        mstreamotpt.Dispose()
+        mstreamerr.Dispose()
+        process.Dispose()
         btnExtractBLVersion.Text = "Killing ADB Server..."
         ShellWaitHide("adb.exe", "kill-server")
         btnExtractBLVersion.Text = "Get Bootloader Version"

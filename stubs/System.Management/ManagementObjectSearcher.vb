@@ -6,6 +6,7 @@ Imports System.IO
 
 Namespace System.Management
     Public Class ManagementObjectSearcher
+        Implements IDisposable
         Private ReadOnly query As String
 
         Public Sub New(ByVal queryString As String)
@@ -22,10 +23,19 @@ Namespace System.Management
             End If
             Return devices
         End Function
+
+        ' Holds nothing to release; WMI's searcher is disposable.
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
     End Class
 
     Public Class ManagementObjectCollection
         Inherits List(Of ManagementObject)
+        Implements IDisposable
+
+        ' Holds nothing to release; WMI's result collection is disposable.
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
     End Class
 
     Public Class ManagementObject
