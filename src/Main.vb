@@ -105,10 +105,9 @@ Public Class Main
     End Sub
     Private Sub btnEnterAPX_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnterAPX.Click
         ChDir(TempDir)
-        Dim bleh = MsgBox("Is your A500 connected with USB Debugging switched on?", MsgBoxStyle.YesNo, "A500 Manager")
         ' Only a No answer returns. Yes and all other results fall through the empty cases and go
         ' on to the reboot sequence.
-        Select Case bleh
+        Select Case MsgBox("Is your A500 connected with USB Debugging switched on?", MsgBoxStyle.YesNo, "A500 Manager")
             Case Is = vbOK
             Case Is = vbCancel
             Case Is = vbAbort
@@ -212,8 +211,7 @@ Public Class Main
 #End Region
 
     Private Sub btnEnterRecovery_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnterRecovery.Click
-        Dim rly = MsgBox("Is your A500 connected with USB Debugging switched on?", MsgBoxStyle.YesNo, "A500 Manager")
-        Select Case rly
+        Select Case MsgBox("Is your A500 connected with USB Debugging switched on?", MsgBoxStyle.YesNo, "A500 Manager")
             Case Is = vbOK
             Case Is = vbCancel
             Case Is = vbAbort
@@ -243,8 +241,7 @@ Public Class Main
         btnEnterRecovery.Enabled = True
     End Sub
     Private Sub btnEnterFastboot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnterFastboot.Click
-        Dim rly = MsgBox("Is your A500 connected with USB Debugging switched on?", MsgBoxStyle.YesNo, "A500 Manager")
-        Select Case rly
+        Select Case MsgBox("Is your A500 connected with USB Debugging switched on?", MsgBoxStyle.YesNo, "A500 Manager")
             Case Is = vbOK
             Case Is = vbCancel
             Case Is = vbAbort
