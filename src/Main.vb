@@ -3,7 +3,7 @@ Imports System.Management
 
 Public Class Main
     ''' <summary>
-    ''' Every helper is extracted here and started by relative name. If TEMP is unset, the
+    ''' Every helper is extracted here and started from here. If TEMP is unset, the
     ''' concatenation leaves a rooted "\A500Manager" path on the current drive.
     ''' </summary>
     Public TempDir As String = Environment.GetEnvironmentVariable("TEMP") & "\A500Manager"
